@@ -30,8 +30,12 @@ Public Class Form1Tests
         Directory.Delete(folder, True)
     End Sub
 
+    Private Shared Function ScenePath(index As Integer) As String
+        Return Path.Combine("textdata", Files(index))
+    End Function
+
     Private Shared Function ReadScene(index As Integer) As String
-        Return System.IO.File.ReadAllText(Path.Combine("textdata", Files(index)), ShiftJis)
+        Return System.IO.File.ReadAllText(ScenePath(index), ShiftJis)
     End Function
 
     Private Sub AssertSaveEnabled(enabled As Boolean)
@@ -82,7 +86,7 @@ Public Class Form1Tests
         form.sentaku.SelectedIndex = 3
         form.henshu.Text = "家の中で本を読みました。"
         form.save.PerformClick()
-        Assert.Equal(ShiftJis.GetBytes("家の中で本を読みました。"), System.IO.File.ReadAllBytes(Path.Combine("textdata", Files(3))))
+        Assert.Equal(ShiftJis.GetBytes("家の中で本を読みました。"), System.IO.File.ReadAllBytes(ScenePath(3)))
         AssertSaveEnabled(False)
     End Sub
 
@@ -98,7 +102,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub AMissingFileShowsTheErrorAndLocksTheEditor()
         form.sentaku.SelectedIndex = 0
-        System.IO.File.Delete(Path.Combine("textdata", Files(2)))
+        System.IO.File.Delete(ScenePath(2))
         Assert.Equal("メッセージエディタ", Answer(DialogResult.OK, Sub() form.sentaku.SelectedIndex = 2))
         Assert.Equal("", form.henshu.Text)
         Assert.True(form.henshu.ReadOnly)
@@ -109,8 +113,8 @@ Public Class Form1Tests
         form.sentaku.SelectedIndex = 7
         form.henshu.Text = "書きかけ"
         ' A folder in the file's place cannot be written, even by root.
-        System.IO.File.Delete(Path.Combine("textdata", Files(7)))
-        Directory.CreateDirectory(Path.Combine("textdata", Files(7)))
+        System.IO.File.Delete(ScenePath(7))
+        Directory.CreateDirectory(ScenePath(7))
         Assert.Equal("メッセージエディタ", Answer(DialogResult.OK, Sub() form.保存ToolStripMenuItem.PerformClick()))
         AssertSaveEnabled(True)
     End Sub
