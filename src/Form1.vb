@@ -112,10 +112,13 @@ Public Class Form1
             変更の破棄ToolStripMenuItem.Enabled = False
         Catch ex As Exception
             ' Any exception lands here, not only a missing file. The editor is emptied and made
-            ' read-only so nothing can be typed for a file that did not load.
+            ' read-only so nothing can be typed for a file that did not load. Emptying it raises
+            ' TextChanged, so saving is turned off again, or the empty text could overwrite the file.
             MessageBox.Show("育成ゲームのファイルが欠落しています。" & vbCrLf & "お手数ですが育成ゲームを再インストール後に、ソフトウェアを起動してください。", "メッセージエディタ", MessageBoxButtons.OK, MessageBoxIcon.Error)
             henshu.Text = ""
             henshu.ReadOnly = True
+            save.Enabled = False
+            保存ToolStripMenuItem.Enabled = False
         End Try
         ' This sits outside the Try so the cursor is restored on both the success path and the
         ' error path.

@@ -106,6 +106,8 @@ Public Class Form1Tests
         Assert.Equal("メッセージエディタ", Answer(DialogResult.OK, Sub() form.sentaku.SelectedIndex = 2))
         Assert.Equal("", form.henshu.Text)
         Assert.True(form.henshu.ReadOnly)
+        form.save.PerformClick()
+        Assert.False(System.IO.File.Exists(ScenePath(2)))
     End Sub
 
     <Fact>
