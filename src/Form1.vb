@@ -22,85 +22,73 @@ Public Class Form1
             If sentaku.SelectedIndex = 0 Then
                 Dim reader As System.IO.StreamReader
                 reader = New System.IO.StreamReader("textdata\sentence1.txt", System.Text.Encoding.GetEncoding("shift_jis"))
-                Dim str As String = reader.ReadToEnd()
-                henshu.Text = str
+                henshu.Text = reader.ReadToEnd()
                 henshu.ReadOnly = False
                 reader.Close()
             ElseIf sentaku.SelectedIndex = 1 Then
                 Dim reader As System.IO.StreamReader
                 reader = New System.IO.StreamReader("textdata\choice.txt", System.Text.Encoding.GetEncoding("shift_jis"))
-                Dim str As String = reader.ReadToEnd()
-                henshu.Text = str
+                henshu.Text = reader.ReadToEnd()
                 henshu.ReadOnly = False
                 reader.Close()
             ElseIf sentaku.SelectedIndex = 2 Then
                 Dim reader As System.IO.StreamReader
                 reader = New System.IO.StreamReader("textdata\soto.txt", System.Text.Encoding.GetEncoding("shift_jis"))
-                Dim str As String = reader.ReadToEnd()
-                henshu.Text = str
+                henshu.Text = reader.ReadToEnd()
                 henshu.ReadOnly = False
                 reader.Close()
             ElseIf sentaku.SelectedIndex = 3 Then
                 Dim reader As System.IO.StreamReader
                 reader = New System.IO.StreamReader("textdata\house.txt", System.Text.Encoding.GetEncoding("shift_jis"))
-                Dim str As String = reader.ReadToEnd()
-                henshu.Text = str
+                henshu.Text = reader.ReadToEnd()
                 henshu.ReadOnly = False
                 reader.Close()
             ElseIf sentaku.SelectedIndex = 4 Then
                 Dim reader As System.IO.StreamReader
                 reader = New System.IO.StreamReader("textdata\game.txt", System.Text.Encoding.GetEncoding("shift_jis"))
-                Dim str As String = reader.ReadToEnd()
-                henshu.Text = str
+                henshu.Text = reader.ReadToEnd()
                 henshu.ReadOnly = False
                 reader.Close()
             ElseIf sentaku.SelectedIndex = 5 Then
                 Dim reader As System.IO.StreamReader
                 reader = New System.IO.StreamReader("textdata\study.txt", System.Text.Encoding.GetEncoding("shift_jis"))
-                Dim str As String = reader.ReadToEnd()
-                henshu.Text = str
+                henshu.Text = reader.ReadToEnd()
                 henshu.ReadOnly = False
                 reader.Close()
             ElseIf sentaku.SelectedIndex = 6 Then
                 Dim reader As System.IO.StreamReader
                 reader = New System.IO.StreamReader("textdata\training.txt", System.Text.Encoding.GetEncoding("shift_jis"))
-                Dim str As String = reader.ReadToEnd()
-                henshu.Text = str
+                henshu.Text = reader.ReadToEnd()
                 henshu.ReadOnly = False
                 reader.Close()
             ElseIf sentaku.SelectedIndex = 7 Then
                 Dim reader As System.IO.StreamReader
                 reader = New System.IO.StreamReader("textdata\business1.txt", System.Text.Encoding.GetEncoding("shift_jis"))
-                Dim str As String = reader.ReadToEnd()
-                henshu.Text = str
+                henshu.Text = reader.ReadToEnd()
                 henshu.ReadOnly = False
                 reader.Close()
             ElseIf sentaku.SelectedIndex = 8 Then
                 Dim reader As System.IO.StreamReader
                 reader = New System.IO.StreamReader("textdata\business2.txt", System.Text.Encoding.GetEncoding("shift_jis"))
-                Dim str As String = reader.ReadToEnd()
-                henshu.Text = str
+                henshu.Text = reader.ReadToEnd()
                 henshu.ReadOnly = False
                 reader.Close()
             ElseIf sentaku.SelectedIndex = 9 Then
                 Dim reader As System.IO.StreamReader
                 reader = New System.IO.StreamReader("textdata\gameover.txt", System.Text.Encoding.GetEncoding("shift_jis"))
-                Dim str As String = reader.ReadToEnd()
-                henshu.Text = str
+                henshu.Text = reader.ReadToEnd()
                 henshu.ReadOnly = False
                 reader.Close()
             ElseIf sentaku.SelectedIndex = 10 Then
                 Dim reader As System.IO.StreamReader
                 reader = New System.IO.StreamReader("textdata\gameover2.txt", System.Text.Encoding.GetEncoding("shift_jis"))
-                Dim str As String = reader.ReadToEnd()
-                henshu.Text = str
+                henshu.Text = reader.ReadToEnd()
                 henshu.ReadOnly = False
                 reader.Close()
             ElseIf sentaku.SelectedIndex = 11 Then
                 Dim reader As System.IO.StreamReader
                 reader = New System.IO.StreamReader("textdata\clear.txt", System.Text.Encoding.GetEncoding("shift_jis"))
-                Dim str As String = reader.ReadToEnd()
-                henshu.Text = str
+                henshu.Text = reader.ReadToEnd()
                 henshu.ReadOnly = False
                 reader.Close()
             End If
